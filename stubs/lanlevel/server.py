@@ -1,5 +1,5 @@
 """Stand-in for the maker's web server (http://www.lanlevel.example/scripts/), which can't be had
-here. stubs/run starts it on 127.0.0.1 and points the program at it through http_proxy, so a
+here. stubs/run starts it on 127.0.0.1 and points the program at it through HTTP_PROXY, so a
 request's path is the whole URL. It answers the two scripts the form calls:
   GET PMSymGetDate.php?a=CODE  the latest catalog date for CODE from dates.ini beside it, or NA
   POST RenveNo.php             appends the decoded report, as a line of JSON, to the reports file
