@@ -57,9 +57,10 @@ Public Class frm_Main
             ' The section lookup uses the manufacturer name, which is why this read comes after
             ' the code-to-name swap.
             txtDate.Text = ReadINI(ps_cadcat & "\" & "PSSymbolsInstalled.ini", txtMFG.Text, "Date", "")
-            ' The worker gets the code as its argument; a failure earlier in this Try skips the
-            ' date read and the web check.
-            BackgroundWorker1.RunWorkerAsync(mfgcode)
+            ' The worker gets the code, the installed date and the name as its argument, as it may
+            ' not read the boxes itself; a failure earlier in this Try skips the date read and the
+            ' web check.
+            BackgroundWorker1.RunWorkerAsync({mfgcode, txtDate.Text, txtMFG.Text})
 
         Catch
         End Try
@@ -203,6 +204,8 @@ Public Class frm_Main
     End Sub
 
     Public Function postPHP(ByVal url As String, ByVal method As String, ByVal data As String)
+        Dim dataStream As Stream = Nothing
+        Dim response As WebResponse = Nothing
         Try
 
             Dim req As WebRequest = WebRequest.Create(url)
@@ -213,11 +216,11 @@ Public Class frm_Main
             ' ContentLength must be the UTF-8 byte count, not the character count, or non-ASCII
             ' text would be cut off.
             req.ContentLength = byteArray.Length
-            Dim dataStream As Stream = req.GetRequestStream()
+            dataStream = req.GetRequestStream()
             dataStream.Write(byteArray, 0, byteArray.Length)
             dataStream.Close()
 
-            Dim response As WebResponse = req.GetResponse()
+            response = req.GetResponse()
             dataStream = response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
             Dim responseFromServer As String = reader.ReadToEnd()
@@ -233,20 +236,23 @@ Public Class frm_Main
             Else
                 MsgBox(sError)
             End If
-            ' On failure the error is shown here and "ERROR" is returned, so SendLog shows it as
-            ' the server reply.
+            ' On failure the error is shown here, the streams and response are closed and "ERROR"
+            ' is returned, so SendLog shows it as the server reply.
+            If dataStream IsNot Nothing Then dataStream.Close()
+            If response IsNot Nothing Then response.Close()
             Return "ERROR"
         End Try
 
     End Function
 
     Shared Function getPHP(ByVal url As String) As String
+        Dim respGET As WebResponse = Nothing
         Try
             Dim reqGET As WebRequest = WebRequest.Create(url)
             reqGET.Timeout = 30000
             My.Application.DoEvents()
             reqGET.Credentials = CredentialCache.DefaultCredentials
-            Dim respGET As WebResponse = reqGET.GetResponse()
+            respGET = reqGET.GetResponse()
             Dim streamGET As Stream = respGET.GetResponseStream()
             Dim readerGET As StreamReader = New StreamReader(streamGET)
             Dim sGET As String = readerGET.ReadToEnd()
@@ -261,18 +267,21 @@ Public Class frm_Main
         Catch ex As Exception
             MsgBox("Unable to get " & url & ". A firewall may be blocking this connection. Please check with your network administrator to make sure an exception is added to your firewall.", MsgBoxStyle.Critical, "ProjectSymbols")
             MsgBox(ex.ToString, MsgBoxStyle.OkCancel, "Symbol Change Request")
-            ' An empty result makes CompareDates skip the out-of-date warning.
+            ' Closing the response closes its stream. An empty result makes CompareDates skip the
+            ' out-of-date warning.
+            If respGET IsNot Nothing Then respGET.Close()
             Return ""
         End Try
     End Function
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim webdate As String = getPHP("http://www.lanlevel.example/scripts/PMSymGetDate.php?a=" & e.Argument)
-        If CompareDates(txtDate.Text, webdate) = "UPDATE REQUIRED" Then
+        Dim webdate As String = getPHP("http://www.lanlevel.example/scripts/PMSymGetDate.php?a=" & e.Argument(0))
+        If CompareDates(e.Argument(1), webdate) = "UPDATE REQUIRED" Then
             Dim myform As New Form
             ' The owner is made topmost so the message is not hidden behind this topmost form.
             myform.TopMost = True
-            MessageBox.Show(myform, "Your symbols for " & txtMFG.Text & " are currently out of date. Please update to the latest (" & webdate & ") using ProjectNotify or our website before reporting an issue.")
+            MessageBox.Show(myform, "Your symbols for " & e.Argument(2) & " are currently out of date. Please update to the latest (" & webdate & ") using ProjectNotify or our website before reporting an issue.")
+            myform.Dispose()
         End If
     End Sub
 
