@@ -1,4 +1,4 @@
-Imports Microsoft.win32
+Imports Microsoft.Win32
 Imports System.Windows.Forms
 Imports System
 Imports System.Net
@@ -106,12 +106,10 @@ Public Class frm_Main
                                 ' REQUIRED".
                                 Dim oDateWeb As DateTime = DateTime.Parse(webdate, culture)
                                 ' Create two local 'expected'-formatted date strings.
-                                Dim oDate1 As DateTime = oDateInstalled
-                                Dim oDate2 As DateTime = oDateWeb
                                 ' Reformatting to MM/dd/yyyy drops the time of day, so only the
                                 ' calendar dates are compared.
-                                Dim StrDate1 As String = Format(oDate1, "MM/dd/yyyy")
-                                Dim StrDate2 As String = Format(oDate2, "MM/dd/yyyy")
+                                Dim StrDate1 As String = Format(oDateInstalled, "MM/dd/yyyy")
+                                Dim StrDate2 As String = Format(oDateWeb, "MM/dd/yyyy")
 
                                 If installeddate = "" Or webdate = "" Then
                                     Return ""
@@ -160,8 +158,7 @@ Public Class frm_Main
             ' details fails.
             Me.Hide()
             Dim tmpKey As RegistryKey
-            Dim tmpRegAccess As RegistryKeyPermissionCheck = RegistryKeyPermissionCheck.ReadWriteSubTree
-            tmpKey = Registry.CurrentUser.CreateSubKey("Software\LanleVel\Registration", tmpRegAccess)
+            tmpKey = Registry.CurrentUser.CreateSubKey("Software\LanleVel\Registration", RegistryKeyPermissionCheck.ReadWriteSubTree)
             tmpKey.SetValue("First Name", txtFirstName.Text)
             tmpKey.SetValue("Last Name", txtLastName.Text)
             tmpKey.SetValue("Company Name", txtCompany.Text)
@@ -210,8 +207,7 @@ Public Class frm_Main
 
             Dim req As WebRequest = WebRequest.Create(url)
             req.Method = method
-            Dim postData As String = data
-            Dim byteArray() As Byte = Encoding.UTF8.GetBytes(postData)
+            Dim byteArray() As Byte = Encoding.UTF8.GetBytes(data)
             req.ContentType = "application/x-www-form-urlencoded"
             ' ContentLength must be the UTF-8 byte count, not the character count, or non-ASCII
             ' text would be cut off.
