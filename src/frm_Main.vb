@@ -15,7 +15,7 @@ Public Class frm_Main
     ''' trailing backslash is trimmed because callers append one.
     ''' </summary>
     Dim ps_cadcat As String = ReadINI(sympointer, "PSCatalogsInstalledINI", "PATH", "").TrimEnd("\")
-    Public s As String = ""
+    Public cmdswitch As String = ""
 
     Private Declare Function GetPrivateProfileString Lib "kernel32.dll" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Public Function ReadINI(ByVal INIFile As String, ByVal Section As String, ByVal Key As String, ByVal sDefault As String) As String
@@ -48,9 +48,9 @@ Public Class frm_Main
             ' The code is captured before the box may be overwritten with the name, because the
             ' web date lookup needs the code.
             Dim mfgcode As String = txtMFG.Text
-            ' s must be set by the caller before Load runs; otherwise the box is left as the
+            ' cmdswitch must be set by the caller before Load runs; otherwise the box is left as the
             ' caller filled it.
-            If s = "/partpreview" Then
+            If cmdswitch = "/partpreview" Then
                 txtMFG.Text = GetName(mfgcode)
             End If
 

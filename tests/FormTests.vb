@@ -25,9 +25,9 @@ Public Class FormTests
     End Sub
 
     ''' <summary>Makes the form as its caller does and shows it, which runs Load.</summary>
-    Shared Function Shown(ByVal s As String, ByVal mfg As String) As frm_Main
+    Shared Function Shown(ByVal cmdswitch As String, ByVal mfg As String) As frm_Main
         Dim form As New frm_Main
-        form.s = s
+        form.cmdswitch = cmdswitch
         form.txtMFG.Text = mfg
         form.Show()
         Return form
